@@ -67,6 +67,8 @@ namespace RenvoTia
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1d)]
         public virtual extern void ReleaseObjects();
+        [DispId(0x1e)]
+        public virtual extern string TableQuery { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] set; }
     }
 
     [TypeLibType((short) 2), ClassInterface((short) 0), ComImport, Guid("958EC1A7-05F3-4D1A-9886-CB760BFE26BA")]
@@ -160,6 +162,27 @@ namespace RenvoTia
         public virtual extern void ShowErrorDialogs();
         [DispId(0x18), MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void SetCursor([In] CursorTypes ct);
+        [DispId(1)]
+        public virtual extern LayerCollection Layers { [return: MarshalAs(UnmanagedType.Interface)] [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
+        [DispId(2)]
+        public virtual extern DrawingObject Drawing { [return: MarshalAs(UnmanagedType.Interface)] [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; }
+        public virtual extern event IDecView4Events_OnPolygonCompletedEventHandler OnPolygonCompleted;
+        public virtual extern event IDecView4Events_OnDistanceMeasuredEventHandler OnDistanceMeasured;
+        public virtual extern event IDecView4Events_OnFeatureIndicatedEventHandler OnFeatureIndicated;
+        public virtual extern event IDecView4Events_OnViewChangedEventHandler OnViewChanged;
+        public virtual extern event IDecView4Events_OnShouldRedrawEventHandler OnShouldRedraw;
+        public virtual extern event IDecView4Events_OnRightClickedEventHandler OnRightClicked;
+        public virtual extern event IDecView4Events_OnCursorMovedEventHandler OnCursorMoved;
+        public virtual extern event IDecView4Events_OnLeftButtonUpEventHandler OnLeftButtonUp;
+        public virtual extern event IDecView4Events_OnLeftButtonDownEventHandler OnLeftButtonDown;
+        public virtual extern event IDecView4Events_OnPaintEventHandler OnPaint;
+        public virtual extern event IDecView4Events_OnKeyPressEventHandler OnKeyPress;
+        public virtual extern event IDecView4Events_OnDeactivateEventHandler OnDeactivate;
+        public virtual extern event IDecView4Events_OnDestroyEventHandler OnDestroy;
+        public virtual extern event IDecView4Events_OnDblClickEventHandler OnDblClick;
+        public virtual extern event IDecView4Events_OnCreateEventHandler OnCreate;
+        public virtual extern event IDecView4Events_OnClickEventHandler OnClick;
+        public virtual extern event IDecView4Events_OnActivateEventHandler OnActivate;
     }
 
     [TypeLibType((short) 2), ClassInterface((short) 0), Guid("0A9B1676-D893-45DF-B6E6-A989FBFEA685"), ComImport]
@@ -338,5 +361,10 @@ namespace RenvoTia
         bool CreateDBFTable([In, MarshalAs(UnmanagedType.BStr)] string dbfname);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1d)]
         void ReleaseObjects();
+        /// <summary>
+        /// The table the attributes are read from: the .dbf file beside the layer's shapefile.
+        /// </summary>
+        [DispId(0x1e)]
+        string TableQuery { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] set; }
     }
 }

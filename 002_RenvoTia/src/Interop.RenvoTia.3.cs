@@ -231,6 +231,52 @@ namespace RenvoTia
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         double GetCoordY(
                     [global::System.Runtime.InteropServices.InAttribute()] int index);
+        
+        /// <summary>
+        /// The name the layer is listed and labelled under.
+        /// </summary>
+        [global::System.Runtime.InteropServices.DispIdAttribute(47)]
+        string LayerName
+        {
+            [global::System.Runtime.InteropServices.DispIdAttribute(47)]
+            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            get;
+            [global::System.Runtime.InteropServices.DispIdAttribute(47)]
+            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: global::System.Runtime.InteropServices.InAttribute()]
+            [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+        
+        /// <summary>
+        /// Path of the shapefile the layer draws.
+        /// </summary>
+        [global::System.Runtime.InteropServices.DispIdAttribute(48)]
+        string Shapefile
+        {
+            [global::System.Runtime.InteropServices.DispIdAttribute(48)]
+            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            get;
+            [global::System.Runtime.InteropServices.DispIdAttribute(48)]
+            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [param: global::System.Runtime.InteropServices.InAttribute()]
+            [param: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)]
+            set;
+        }
+        
+        /// <summary>
+        /// The layer's attribute table; its TableQuery names the table file.
+        /// </summary>
+        [global::System.Runtime.InteropServices.DispIdAttribute(49)]
+        RenvoTia.AttributeTableObject AttributeTable
+        {
+            [global::System.Runtime.InteropServices.DispIdAttribute(49)]
+            [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [return: global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Interface)]
+            get;
+        }
     }
     
     /// <summary>

@@ -74,6 +74,14 @@ Public Class FormMain
         AxDecView41.Drawing.ZoomAll()
     End Sub
 
+    Private Sub mnuPan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPan.Click
+        AxDecView41.Drawing.Pan()
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+
     Private Sub AxDecView41_OnShouldRedraw(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AxDecView41.OnShouldRedraw
         doRedraw()
     End Sub
