@@ -2,8 +2,6 @@ Imports AxRenvoTia
 Imports DecView4
 Imports RenvoTia
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' FormMain shown as the program shows it, its menus clicked; the result read from the map control
 ''' stand-in's layers, view and picture, or from standard output.
@@ -48,11 +46,8 @@ Public Class FormMainTests
         Dim answered As Boolean = False
         AddHandler timer.Tick,
             Sub()
-                Dim shown As Form = Form.ActiveForm
-                For Each open As Form In Application.OpenForms
-                    If open.Modal Then shown = open
-                Next
-                If shown Is Nothing OrElse Not shown.Modal Then Return
+                Dim shown As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(open) open.Modal)
+                If shown Is Nothing Then Return
                 If Not answered Then
                     answered = True
                     Dim buttons = shown.Controls.OfType(Of Button)()

@@ -1,3 +1,4 @@
+// Part of the replacement for the DecView4Support library: see DBFTableClass.cs.
 using System;
 using System.Collections.Generic;
 using System.IO;
