@@ -56,10 +56,14 @@ namespace DecView4
 		/// </summary>
 		public DVRectangle FullExtent()
 		{
+			return Union(LayerItems.ConvertAll(layer => ReadExtent(layer.Shapefile)));
+		}
+
+		private DVRectangle Union(List<DVRectangle?> extents)
+		{
 			DVRectangle? full = null;
-			foreach (LayerObject layer in LayerItems)
+			foreach (DVRectangle? extent in extents)
 			{
-				DVRectangle? extent = ReadExtent(layer.Shapefile);
 				if (extent == null)
 					continue;
 				DVRectangle e = extent.Value;
@@ -134,15 +138,17 @@ namespace DecView4
 		public void Redraw()
 		{
 			Bitmap picture = new Bitmap(Math.Max(1, pictureSize.Width), Math.Max(1, pictureSize.Height));
-			DVRectangle v = View;
+			List<DVRectangle?> extents = LayerItems.ConvertAll(layer => ReadExtent(layer.Shapefile));
+			DVRectangle v = view ?? Union(extents);
 			double sx = picture.Width / (v.x2 - v.x1), sy = picture.Height / (v.y2 - v.y1);
 			using (Graphics g = Graphics.FromImage(picture))
 			{
 				g.Clear(Color.White);
 				int listed = 0;
-				foreach (LayerObject layer in LayerItems)
+				for (int i = 0; i < LayerItems.Count; i++)
 				{
-					DVRectangle? extent = ReadExtent(layer.Shapefile);
+					LayerObject layer = LayerItems[i];
+					DVRectangle? extent = extents[i];
 					if (extent == null)
 					{
 						g.DrawString(layer.LayerName, Font, Brushes.Black, 4, 4 + Font.Height * listed++);
