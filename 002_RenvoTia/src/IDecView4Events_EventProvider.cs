@@ -75,9 +75,10 @@ namespace RenvoTia {
         /// </summary>
         public void remove_OnPolygonCompleted(IDecView4Events_OnPolygonCompletedEventHandler h) {
             lock (this) {
-                // Count taken before any removal. A value of 1 means the match found below is the
-                // last sink of any kind, and that triggers the full disconnect.
-                int tmp = m_aEventSinkHelpers.Count;
+                // Count taken before any removal, 0 while no sink is registered and the list is
+                // null. A value of 1 means the match found below is the last sink of any kind, and
+                // that triggers the full disconnect.
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 // The loop stops at the first match, so one call removes one registration. If no
                 // sink matches, nothing changes and no exception is raised.
                 for (int i = 0; (i < tmp); i = (i + 1)) {
@@ -135,7 +136,7 @@ namespace RenvoTia {
             // The list holds sinks for every event kind. Removing the last OnDistanceMeasured
             // handler therefore keeps the connection open while any other handler remains.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnDistanceMeasuredDelegate != null) 
@@ -179,7 +180,7 @@ namespace RenvoTia {
             // Matches only sinks whose OnFeatureIndicated slot equals the handler, and disconnects
             // fully when the list held one entry.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnFeatureIndicatedDelegate != null) 
@@ -223,7 +224,7 @@ namespace RenvoTia {
         public void remove_OnViewChanged(IDecView4Events_OnViewChangedEventHandler h) {
             // Removes at most one matching OnViewChanged registration per call.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnViewChangedDelegate != null) 
@@ -266,7 +267,7 @@ namespace RenvoTia {
         public void remove_OnShouldRedraw(IDecView4Events_OnShouldRedrawEventHandler h) {
             // A handler that was never added leaves the list and the connection untouched.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnShouldRedrawDelegate != null) 
@@ -310,7 +311,7 @@ namespace RenvoTia {
             // Finds the first sink whose OnRightClicked slot equals the handler, then Unadvises it
             // by its stored cookie.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnRightClickedDelegate != null) 
@@ -353,7 +354,7 @@ namespace RenvoTia {
         public void remove_OnCursorMoved(IDecView4Events_OnCursorMovedEventHandler h) {
             // Disconnects completely only when this was the sole remaining sink of any event kind.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnCursorMovedDelegate != null) 
@@ -396,7 +397,7 @@ namespace RenvoTia {
         public void remove_OnLeftButtonUp(IDecView4Events_OnLeftButtonUpEventHandler h) {
             // Removes one OnLeftButtonUp registration, the earliest one added that matches.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnLeftButtonUpDelegate != null) 
@@ -440,7 +441,7 @@ namespace RenvoTia {
             // Matches on the OnLeftButtonDown slot alone. Sinks for other events are skipped by
             // the null test.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnLeftButtonDownDelegate != null) 
@@ -483,7 +484,7 @@ namespace RenvoTia {
         public void remove_OnPaint(IDecView4Events_OnPaintEventHandler h) {
             // Releases the connection point only when the list held just this one sink.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnPaintDelegate != null) 
@@ -526,7 +527,7 @@ namespace RenvoTia {
         public void remove_OnKeyPress(IDecView4Events_OnKeyPressEventHandler h) {
             // Equality is by delegate target and method, not by reference.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnKeyPressDelegate != null) 
@@ -570,7 +571,7 @@ namespace RenvoTia {
             // The first matching OnDeactivate sink is unadvised and dropped. Later duplicates stay
             // registered.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnDeactivateDelegate != null) 
@@ -614,7 +615,7 @@ namespace RenvoTia {
             // Removing the only remaining sink tears down the connection, so a later add
             // reconnects through Init.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnDestroyDelegate != null) 
@@ -657,7 +658,7 @@ namespace RenvoTia {
         public void remove_OnDblClick(IDecView4Events_OnDblClickEventHandler h) {
             // Unadvises the matching OnDblClick sink using the cookie saved when it was added.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnDblClickDelegate != null) 
@@ -700,7 +701,7 @@ namespace RenvoTia {
         public void remove_OnCreate(IDecView4Events_OnCreateEventHandler h) {
             // Stops after the first OnCreate match, whether or not the connection is kept.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnCreateDelegate != null) 
@@ -744,7 +745,7 @@ namespace RenvoTia {
         public void remove_OnClick(IDecView4Events_OnClickEventHandler h) {
             // An OnClick handler not in the list causes no change and no error.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnClickDelegate != null) 
@@ -788,7 +789,7 @@ namespace RenvoTia {
         public void remove_OnActivate(IDecView4Events_OnActivateEventHandler h) {
             // Disconnects fully only when this sink was the last one in the list.
             lock (this) {
-                int tmp = m_aEventSinkHelpers.Count;
+                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 for (int i = 0; (i < tmp); i = (i + 1)) {
                     IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     if (((tmp2.m_OnActivateDelegate != null) 

@@ -79,7 +79,7 @@ namespace RenvoTia
         /// marshalling copies them in as well as out.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(4)]
-        public virtual extern void GetField([In] int index, [Out, MarshalAs(UnmanagedType.BStr), In] ref string FieldName, [In, MarshalAs(UnmanagedType.BStr)] ref string FieldLabel, [MarshalAs(UnmanagedType.Interface), In, Out] ref StyleObject style);
+        public virtual extern void GetField([In] int index, [Out, MarshalAs(UnmanagedType.BStr), In] ref string FieldName, [Out, MarshalAs(UnmanagedType.BStr), In] ref string FieldLabel, [MarshalAs(UnmanagedType.Interface), In, Out] ref StyleObject style);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(5)]
         public virtual extern void UpdateField([In] int index, [In, MarshalAs(UnmanagedType.BStr)] string FieldName, [In, MarshalAs(UnmanagedType.BStr)] string FieldLabel, [In, MarshalAs(UnmanagedType.Interface)] StyleObject style);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(6)]

@@ -89,6 +89,7 @@ Public Class FormMain
     Private Sub mnuImpShape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuImpShape.Click
         Dim CurrentForm As New frmShapeNetwork
         Call CurrentForm.ImportShapeNetwork()
+        CurrentForm.Dispose()
     End Sub
 
     Private Sub mnuOpenShape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenShape.Click
