@@ -50,6 +50,53 @@ namespace RenvoTia
     {
     }
 
+    /// <summary>
+    /// Dispatch-based interface (TypeLibType 4160 is dual plus dispatchable). Calls are bound by
+    /// DispId, not by declaration order, so reordering members here is harmless but changing a
+    /// DispId is not.
+    /// </summary>
+    [ComImport, TypeLibType((short) 4160), Guid("F80E6524-0BF1-4DDD-B327-6DE22D34A4F5")]
+    public interface IAttributeTableObject
+    {
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(8)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        AttrFieldObject GetField([In] int index);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(12)]
+        void OpenTableQuery();
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(13)]
+        void CloseTableQuery();
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(14)]
+        bool GotoFeature([In] int featureid, [In] bool relative);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(15)]
+        void CalculateThemes([In, MarshalAs(UnmanagedType.BStr)] string field, [In] ThemeCalculationMethods thememethod, [In] int rangecount, [In] int colour1, [In] int colour2);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x12)]
+        double GetFieldDoubleValue([In, MarshalAs(UnmanagedType.BStr)] string field);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x13)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string GetFieldStringValue([In, MarshalAs(UnmanagedType.BStr)] string field);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x17)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        StyleObject GetFeatureThemeStyle([In] int layerindex, [In] int featureid);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x18)]
+        int FindFeature([In, MarshalAs(UnmanagedType.BStr)] string field, [In, MarshalAs(UnmanagedType.BStr)] string Value, [In] bool partialKey);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x19)]
+        void ClearFields();
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1a)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        AttrFieldObject AppendField();
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1b)]
+        void UpdateField([In] int index, [In, MarshalAs(UnmanagedType.Interface)] AttrFieldObject field);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1c)]
+        bool CreateDBFTable([In, MarshalAs(UnmanagedType.BStr)] string dbfname);
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1d)]
+        void ReleaseObjects();
+        /// <summary>
+        /// The table the attributes are read from: the .dbf file beside the layer's shapefile.
+        /// </summary>
+        [DispId(0x1e)]
+        string TableQuery { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] set; }
+    }
+
     [ComImport, Guid("F80E6524-0BF1-4DDD-B327-6DE22D34A4F5")]
     public interface AttributeTableObject : IAttributeTableObject
     {
