@@ -8,7 +8,7 @@ namespace RenvoTia
     /// events (IDecView4Events_SinkHelper, AxDecView4EventMulticaster). The Guid is the IID that
     /// IDecView4Events_EventProvider.Init asks the connection point container for.
     /// </summary>
-    [ComImport, Guid("0BC35D8C-DBD6-4F11-B65F-728E7E992B39"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType((short) 0x1000)]
+    [ComImport, Guid("0BC35D8C-DBD6-4F11-B65F-728E7E992B39"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IDecView4Events
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]
@@ -106,7 +106,7 @@ namespace RenvoTia
     /// The events of IDecView4Events as .NET events. The runtime serves them for a COM object through
     /// IDecView4Events_EventProvider, which the ComEventInterface attribute names.
     /// </summary>
-    [ComEventInterface(typeof(IDecView4Events), typeof(IDecView4Events_EventProvider)), ComVisible(false), TypeLibType((short) 16)]
+    [ComEventInterface(typeof(IDecView4Events), typeof(IDecView4Events_EventProvider)), ComVisible(false), TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IDecView4Events_Event
     {
         event IDecView4Events_OnPolygonCompletedEventHandler OnPolygonCompleted;

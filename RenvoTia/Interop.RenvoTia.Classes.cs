@@ -10,8 +10,8 @@ namespace RenvoTia
     /// Guid must match the registered type library. Member DispIds must stay identical to those on
     /// IAttributeTableObject or late-bound calls reach the wrong method.
     /// </summary>
-    [ComImport, Guid("59D3CF00-5976-4D05-97D9-748417F0133C"), TypeLibType((short) 2)]
-    [ClassInterface((short) 0)]
+    [ComImport, Guid("59D3CF00-5976-4D05-97D9-748417F0133C"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
+    [ClassInterface(ClassInterfaceType.None)]
     public class AttributeTableObjectClass : IAttributeTableObject, AttributeTableObject
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(8)]
@@ -71,7 +71,7 @@ namespace RenvoTia
         public virtual extern string TableQuery { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] get; [param: In, MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall), DispId(0x1e)] set; }
     }
 
-    [TypeLibType((short) 2), ClassInterface((short) 0), ComImport, Guid("958EC1A7-05F3-4D1A-9886-CB760BFE26BA")]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComImport, Guid("958EC1A7-05F3-4D1A-9886-CB760BFE26BA")]
     public class ChartObjectClass : IChartObject, ChartObject
     {
         /// <summary>
@@ -130,7 +130,7 @@ namespace RenvoTia
     /// IDecView4Events_Event. TypeLibType 34 marks it creatable and a control. Instances must be
     /// created through COM, since every member is extern and routed by DispId.
     /// </summary>
-    [ClassInterface((short) 0), Guid("A5733BD5-964A-4F3B-84C0-311D67E5E79E"), TypeLibType((short) 34), ComImport, ComSourceInterfaces("RenvoTia.IDecView4Events\0\0")]
+    [ClassInterface(ClassInterfaceType.None), Guid("A5733BD5-964A-4F3B-84C0-311D67E5E79E"), TypeLibType(34), ComImport, ComSourceInterfaces("RenvoTia.IDecView4Events\0\0")]
     public class DecView4Class : IDecView4, DecView4, IDecView4Events_Event
     {
         /// <summary>
@@ -185,7 +185,7 @@ namespace RenvoTia
         public virtual extern event IDecView4Events_OnActivateEventHandler OnActivate;
     }
 
-    [TypeLibType((short) 2), ClassInterface((short) 0), Guid("0A9B1676-D893-45DF-B6E6-A989FBFEA685"), ComImport]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), Guid("0A9B1676-D893-45DF-B6E6-A989FBFEA685"), ComImport]
     public class DrawingObjectClass : IDrawingObject, DrawingObject
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(5)]
@@ -300,7 +300,7 @@ namespace RenvoTia
         public double y2;
     }
 
-    [ComImport, Guid("798210AF-6732-46C4-9B64-DA47E21AB9E4"), TypeLibType((short) 2), ClassInterface((short) 0)]
+    [ComImport, Guid("798210AF-6732-46C4-9B64-DA47E21AB9E4"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None)]
     public class FrameObjectClass : IFrameObject, FrameObject
     {
         /// <summary>

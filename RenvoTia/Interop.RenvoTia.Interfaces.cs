@@ -9,7 +9,7 @@ namespace RenvoTia
     /// here would send calls to the wrong native method. Changing a DispId would break only
     /// late-bound callers.
     /// </summary>
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.GuidAttribute("30273B8B-D9B2-4259-88F0-8E9CA83B5DFD")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ILayerObject
@@ -283,7 +283,7 @@ namespace RenvoTia
     /// Same dual-interface layout rule as above: member order defines the vtable.
     /// </summary>
     [global::System.Runtime.InteropServices.GuidAttribute("F561B091-B779-4A24-908A-9E0C881DDB0B")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface INetworkObject
     {
@@ -306,7 +306,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("528810D0-647B-4D54-AC28-58B39D0AD325")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface INorthArrowObject
     {
@@ -321,7 +321,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("D17451B3-EDD6-457A-94C6-2E405EB477F2")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface IScaleBarObject
     {
@@ -339,7 +339,7 @@ namespace RenvoTia
     /// Entries are identified by a layer index plus a feature id. Both must be supplied together.
     /// </summary>
     [global::System.Runtime.InteropServices.GuidAttribute("29EE8DA3-B9EF-4835-A325-D857EC24B6F9")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ISelectedFeatureCollection
     {
@@ -383,7 +383,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("6D2F80B4-1793-42D3-BA49-483FAEA8C283")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface IStyleObject
     {
@@ -401,7 +401,7 @@ namespace RenvoTia
         void ReleaseObjects();
     }
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.GuidAttribute("7102C72A-8819-4F1F-8E83-EE8D6DF9159A")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ISymbolCollection
@@ -431,7 +431,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("D79FF484-310D-4BBE-B063-C9B849C5A9FC")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ITemporaryGraphic
     {
@@ -469,7 +469,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("068C3E17-4B4E-43C3-B6F3-81784C0E1CD9")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ITextCollection
     {
@@ -508,7 +508,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("72AFB136-A7BE-470D-BBC0-004104F6BCD1")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ITextObject
     {
@@ -533,7 +533,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("C734986F-2090-4AC9-84E3-C80500AB7784")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface IThemeCollection
     {
@@ -597,7 +597,7 @@ namespace RenvoTia
         void ReleaseObjects();
     }
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.GuidAttribute("3AEBF7EC-D0E7-419B-A6CB-EF19904E884D")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface IThemeObject
@@ -608,7 +608,7 @@ namespace RenvoTia
         void ReleaseObjects();
     }
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.GuidAttribute("92F71096-79AF-4980-AAF8-7F6C26C948FB")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ITrackerCollection
@@ -657,7 +657,7 @@ namespace RenvoTia
     }
     
     [global::System.Runtime.InteropServices.GuidAttribute("CDF3CD14-8E66-4F68-B352-0BE10EC6A76C")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)4160))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(4160)]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     public interface ITrackerObject
     {

@@ -7,7 +7,7 @@ namespace RenvoTia
     /// Default interface of the map control: its layers, its drawing and the call that fits the
     /// drawing to the control's size. DispIds must stay those of DecView4Class.
     /// </summary>
-    [ComImport, Guid("57706589-C152-401C-B9DA-968821BECB38"), TypeLibType((short) 4160)]
+    [ComImport, Guid("57706589-C152-401C-B9DA-968821BECB38"), TypeLibType(4160)]
     public interface IDecView4
     {
         [DispId(1)]
@@ -30,7 +30,7 @@ namespace RenvoTia
     /// The control's layers, by index in the order AddLayer created them. A layer returned by
     /// AddLayer is changed on the caller's side and written back with UpdateLayer at its index.
     /// </summary>
-    [ComImport, Guid("3FF4B072-99AF-4393-ABF0-E92EF7BEB5C4"), TypeLibType((short) 4160)]
+    [ComImport, Guid("3FF4B072-99AF-4393-ABF0-E92EF7BEB5C4"), TypeLibType(4160)]
     public interface ILayerCollection
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1)]
@@ -55,7 +55,7 @@ namespace RenvoTia
     /// DispId, not by declaration order, so reordering members here is harmless but changing a
     /// DispId is not.
     /// </summary>
-    [ComImport, TypeLibType((short) 4160), Guid("F80E6524-0BF1-4DDD-B327-6DE22D34A4F5")]
+    [ComImport, TypeLibType(4160), Guid("F80E6524-0BF1-4DDD-B327-6DE22D34A4F5")]
     public interface IAttributeTableObject
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(8)]
@@ -105,7 +105,7 @@ namespace RenvoTia
     /// <summary>
     /// The drawing of the map control. DispIds are those of DrawingObjectClass.
     /// </summary>
-    [ComImport, Guid("85CEC82A-41F9-46BA-8568-037A024F02EA"), TypeLibType((short) 4160)]
+    [ComImport, Guid("85CEC82A-41F9-46BA-8568-037A024F02EA"), TypeLibType(4160)]
     public interface IDrawingObject
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(5)]
@@ -155,7 +155,7 @@ namespace RenvoTia
     {
     }
 
-    [ComImport, Guid("444955BC-6740-4CD0-84B1-246313DFDE8F"), TypeLibType((short) 4160)]
+    [ComImport, Guid("444955BC-6740-4CD0-84B1-246313DFDE8F"), TypeLibType(4160)]
     public interface IChartObject
     {
     }
@@ -165,7 +165,7 @@ namespace RenvoTia
     {
     }
 
-    [ComImport, Guid("88767A9F-892A-4461-BE3D-FC423D6E720C"), TypeLibType((short) 4160)]
+    [ComImport, Guid("88767A9F-892A-4461-BE3D-FC423D6E720C"), TypeLibType(4160)]
     public interface IFrameObject
     {
     }
