@@ -31,14 +31,14 @@ namespace RenvoTia {
         private void Init() {
             // Runs on the first add, and again on the first add after the last handler was
             // removed. It rebuilds both the connection point and the sink list.
-            UCOMIConnectionPoint tmp = null;
+            UCOMIConnectionPoint connectionPoint = null;
             // Interface ID of the outgoing event interface the sinks implement. It must match what
             // the control exposes, or FindConnectionPoint fails.
-            System.Guid tmp2 = new System.Guid(new byte[] {140,93,195,11,214,219,17,79,182,95,114,142,126,153,43,57});
+            System.Guid iid = typeof(IDecView4Events).GUID;
             // If the container has no connection point for this interface, the call throws through
             // interop. Nothing is stored and the caller's handler is not added.
-            m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            m_ConnectionPoint = ((UCOMIConnectionPoint)(tmp));
+            m_ConnectionPointContainer.FindConnectionPoint(ref iid, out connectionPoint);
+            m_ConnectionPoint = connectionPoint;
             // A new list each time, because removing the last handler drops the previous one.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
@@ -55,18 +55,18 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
                 // Advise must follow Init, because m_ConnectionPoint is null until then. The
                 // control returns a cookie that identifies this one sink.
-                m_ConnectionPoint.Advise(tmp, out tmp2);
+                m_ConnectionPoint.Advise(sink, out cookie);
                 // This cookie is the only way to Unadvise this sink later, so it stays with the
                 // sink.
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnPolygonCompletedDelegate = h;
+                sink.m_dwCookie = cookie;
+                sink.m_OnPolygonCompletedDelegate = h;
                 // The sink is listed only after Advise succeeds. If Advise throws, the sink is
                 // never stored.
-                m_aEventSinkHelpers.Add(tmp);
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -78,25 +78,25 @@ namespace RenvoTia {
                 // Count taken before any removal, 0 while no sink is registered and the list is
                 // null. A value of 1 means the match found below is the last sink of any kind, and
                 // that triggers the full disconnect.
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
                 // The loop stops at the first match, so one call removes one registration. If no
                 // sink matches, nothing changes and no exception is raised.
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
                     // Sinks created by the other add methods leave this field null, which is why
                     // it is tested first. Delegate Equals compares target and method, so a newly
                     // built delegate for the same method on the same object still matches.
-                    if (((tmp2.m_OnPolygonCompletedDelegate != null) 
-                                && tmp2.m_OnPolygonCompletedDelegate.Equals(h))) {
+                    if (((sink.m_OnPolygonCompletedDelegate != null) 
+                                && sink.m_OnPolygonCompletedDelegate.Equals(h))) {
                         // Removing inside the loop is sound only because every path breaks right
                         // after it.
                         m_aEventSinkHelpers.RemoveAt(i);
                         // The list entry is already gone here, so if Unadvise throws, this sink is
                         // no longer tracked.
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
                         // Other sinks, possibly for other events, still use the connection point,
                         // so it stays open.
-                        if ((tmp > 1)) {
+                        if ((count > 1)) {
                             break;
                         }
                         // The last sink is gone. Release the connection point's runtime wrapper
@@ -120,12 +120,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnDistanceMeasuredDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnDistanceMeasuredDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -136,14 +136,14 @@ namespace RenvoTia {
             // The list holds sinks for every event kind. Removing the last OnDistanceMeasured
             // handler therefore keeps the connection open while any other handler remains.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnDistanceMeasuredDelegate != null) 
-                                && tmp2.m_OnDistanceMeasuredDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnDistanceMeasuredDelegate != null) 
+                                && sink.m_OnDistanceMeasuredDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -164,12 +164,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnFeatureIndicatedDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnFeatureIndicatedDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -180,14 +180,14 @@ namespace RenvoTia {
             // Matches only sinks whose OnFeatureIndicated slot equals the handler, and disconnects
             // fully when the list held one entry.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnFeatureIndicatedDelegate != null) 
-                                && tmp2.m_OnFeatureIndicatedDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnFeatureIndicatedDelegate != null) 
+                                && sink.m_OnFeatureIndicatedDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -209,12 +209,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnViewChangedDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnViewChangedDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -224,14 +224,14 @@ namespace RenvoTia {
         public void remove_OnViewChanged(IDecView4Events_OnViewChangedEventHandler h) {
             // Removes at most one matching OnViewChanged registration per call.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnViewChangedDelegate != null) 
-                                && tmp2.m_OnViewChangedDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnViewChangedDelegate != null) 
+                                && sink.m_OnViewChangedDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -252,12 +252,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnShouldRedrawDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnShouldRedrawDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -267,14 +267,14 @@ namespace RenvoTia {
         public void remove_OnShouldRedraw(IDecView4Events_OnShouldRedrawEventHandler h) {
             // A handler that was never added leaves the list and the connection untouched.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnShouldRedrawDelegate != null) 
-                                && tmp2.m_OnShouldRedrawDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnShouldRedrawDelegate != null) 
+                                && sink.m_OnShouldRedrawDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -295,12 +295,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnRightClickedDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnRightClickedDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -311,14 +311,14 @@ namespace RenvoTia {
             // Finds the first sink whose OnRightClicked slot equals the handler, then Unadvises it
             // by its stored cookie.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnRightClickedDelegate != null) 
-                                && tmp2.m_OnRightClickedDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnRightClickedDelegate != null) 
+                                && sink.m_OnRightClickedDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -339,12 +339,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnCursorMovedDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnCursorMovedDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -354,14 +354,14 @@ namespace RenvoTia {
         public void remove_OnCursorMoved(IDecView4Events_OnCursorMovedEventHandler h) {
             // Disconnects completely only when this was the sole remaining sink of any event kind.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnCursorMovedDelegate != null) 
-                                && tmp2.m_OnCursorMovedDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnCursorMovedDelegate != null) 
+                                && sink.m_OnCursorMovedDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -382,12 +382,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnLeftButtonUpDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnLeftButtonUpDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -397,14 +397,14 @@ namespace RenvoTia {
         public void remove_OnLeftButtonUp(IDecView4Events_OnLeftButtonUpEventHandler h) {
             // Removes one OnLeftButtonUp registration, the earliest one added that matches.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnLeftButtonUpDelegate != null) 
-                                && tmp2.m_OnLeftButtonUpDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnLeftButtonUpDelegate != null) 
+                                && sink.m_OnLeftButtonUpDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -425,12 +425,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnLeftButtonDownDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnLeftButtonDownDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -441,14 +441,14 @@ namespace RenvoTia {
             // Matches on the OnLeftButtonDown slot alone. Sinks for other events are skipped by
             // the null test.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnLeftButtonDownDelegate != null) 
-                                && tmp2.m_OnLeftButtonDownDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnLeftButtonDownDelegate != null) 
+                                && sink.m_OnLeftButtonDownDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -469,12 +469,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnPaintDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnPaintDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -484,14 +484,14 @@ namespace RenvoTia {
         public void remove_OnPaint(IDecView4Events_OnPaintEventHandler h) {
             // Releases the connection point only when the list held just this one sink.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnPaintDelegate != null) 
-                                && tmp2.m_OnPaintDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnPaintDelegate != null) 
+                                && sink.m_OnPaintDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -512,12 +512,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnKeyPressDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnKeyPressDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -527,14 +527,14 @@ namespace RenvoTia {
         public void remove_OnKeyPress(IDecView4Events_OnKeyPressEventHandler h) {
             // Equality is by delegate target and method, not by reference.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnKeyPressDelegate != null) 
-                                && tmp2.m_OnKeyPressDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnKeyPressDelegate != null) 
+                                && sink.m_OnKeyPressDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -555,12 +555,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnDeactivateDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnDeactivateDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -571,14 +571,14 @@ namespace RenvoTia {
             // The first matching OnDeactivate sink is unadvised and dropped. Later duplicates stay
             // registered.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnDeactivateDelegate != null) 
-                                && tmp2.m_OnDeactivateDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnDeactivateDelegate != null) 
+                                && sink.m_OnDeactivateDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -599,12 +599,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnDestroyDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnDestroyDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -615,14 +615,14 @@ namespace RenvoTia {
             // Removing the only remaining sink tears down the connection, so a later add
             // reconnects through Init.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnDestroyDelegate != null) 
-                                && tmp2.m_OnDestroyDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnDestroyDelegate != null) 
+                                && sink.m_OnDestroyDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -643,12 +643,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnDblClickDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnDblClickDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -658,14 +658,14 @@ namespace RenvoTia {
         public void remove_OnDblClick(IDecView4Events_OnDblClickEventHandler h) {
             // Unadvises the matching OnDblClick sink using the cookie saved when it was added.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnDblClickDelegate != null) 
-                                && tmp2.m_OnDblClickDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnDblClickDelegate != null) 
+                                && sink.m_OnDblClickDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -686,12 +686,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnCreateDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnCreateDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -701,14 +701,14 @@ namespace RenvoTia {
         public void remove_OnCreate(IDecView4Events_OnCreateEventHandler h) {
             // Stops after the first OnCreate match, whether or not the connection is kept.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnCreateDelegate != null) 
-                                && tmp2.m_OnCreateDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnCreateDelegate != null) 
+                                && sink.m_OnCreateDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -730,12 +730,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnClickDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnClickDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -745,14 +745,14 @@ namespace RenvoTia {
         public void remove_OnClick(IDecView4Events_OnClickEventHandler h) {
             // An OnClick handler not in the list causes no change and no error.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnClickDelegate != null) 
-                                && tmp2.m_OnClickDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnClickDelegate != null) 
+                                && sink.m_OnClickDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -774,12 +774,12 @@ namespace RenvoTia {
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                IDecView4Events_SinkHelper tmp = new IDecView4Events_SinkHelper();
-                int tmp2 = 0;
-                m_ConnectionPoint.Advise(tmp, out tmp2);
-                tmp.m_dwCookie = tmp2;
-                tmp.m_OnActivateDelegate = h;
-                m_aEventSinkHelpers.Add(tmp);
+                IDecView4Events_SinkHelper sink = new IDecView4Events_SinkHelper();
+                int cookie = 0;
+                m_ConnectionPoint.Advise(sink, out cookie);
+                sink.m_dwCookie = cookie;
+                sink.m_OnActivateDelegate = h;
+                m_aEventSinkHelpers.Add(sink);
             }
         }
         
@@ -789,14 +789,14 @@ namespace RenvoTia {
         public void remove_OnActivate(IDecView4Events_OnActivateEventHandler h) {
             // Disconnects fully only when this sink was the last one in the list.
             lock (this) {
-                int tmp = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
-                for (int i = 0; (i < tmp); i = (i + 1)) {
-                    IDecView4Events_SinkHelper tmp2 = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
-                    if (((tmp2.m_OnActivateDelegate != null) 
-                                && tmp2.m_OnActivateDelegate.Equals(h))) {
+                int count = ((m_aEventSinkHelpers == null) ? 0 : m_aEventSinkHelpers.Count);
+                for (int i = 0; (i < count); i = (i + 1)) {
+                    IDecView4Events_SinkHelper sink = ((IDecView4Events_SinkHelper)(m_aEventSinkHelpers[i]));
+                    if (((sink.m_OnActivateDelegate != null) 
+                                && sink.m_OnActivateDelegate.Equals(h))) {
                         m_aEventSinkHelpers.RemoveAt(i);
-                        m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
-                        if ((tmp > 1)) {
+                        m_ConnectionPoint.Unadvise(sink.m_dwCookie);
+                        if ((count > 1)) {
                             break;
                         }
                         Marshal.ReleaseComObject(m_ConnectionPoint);
