@@ -93,7 +93,7 @@ Public Class FormMain
     End Sub
 
     Private Sub mnuOpenShape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenShape.Click
-        Dim ol As New DecView4Support.VectorSourceClass
+        Dim geomSrc As New DecView4Support.VectorSourceClass
         OpenFileDialog1.DefaultExt = "shp"
         OpenFileDialog1.Filter = "ESRI shapefiles (*.shp)|*.shp"
         ' Clearing the name first means a cancelled dialog leaves it empty, so the test below
@@ -101,7 +101,7 @@ Public Class FormMain
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
-            ol.OpenShapefileNetwork(OpenFileDialog1.FileName)
+            geomSrc.OpenShapefileNetwork(OpenFileDialog1.FileName)
         End If
     End Sub
 
